@@ -149,15 +149,16 @@ Partial Public Class CMainImplements
             With COTreeView
                 .Nodes.Add("02", "Официален сайт на проекта", "_4301", "_4302").Tag = "01"
                 .Nodes.Add("04", "ЦГМ - разписания и маршрути", "_4501", "_4502").Tag = "02"
+                .Nodes.Add("05", "Мобилни пакети и разписания", "_4801", "_4802").Tag = "03"
                 .Nodes.Add("06", "Предложения и контакти", "_4701", "_4702").Tag = "04"
-                .SelectedNode = .Nodes.Item("01")
+                .SelectedNode = .Nodes.Item("02")
             End With
         End Function
 
         ''' <summary>
-        ''' Dispatch reads each node's Tag, not its key, so the keys "02", "04" and "06" never
-        ''' pick a page. Tag "01" opens the project site, "02" the timetables and "04" the
-        ''' contacts.
+        ''' Dispatch reads each node's Tag, not its key, so the keys "02", "04", "05" and "06"
+        ''' never pick a page. Tag "01" opens the project site, "02" the timetables, "03" the
+        ''' mobile packets and "04" the contacts.
         ''' </summary>
         Private Shared Sub COTreeView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles COTreeView.DoubleClick
             ' Double-clicking empty space or a node without a Tag does nothing.
@@ -281,6 +282,115 @@ Partial Public Class CMainImplements
             Public Sub New()
 
             End Sub
+
+            ''' <summary>
+            ''' Builds the page: the groups and packets grids above, the timetable tabs and the
+            ''' generator below. The tables hold a small sample in the form the generator writes.
+            ''' </summary>
+            Public Function FIntefaceIni() As Boolean
+                Dim OIntHour As Integer
+                Dim ODataGridView As DataGridView
+                Dim ODataTable As DataTable
+
+                With Me
+                    .Dock = DockStyle.Fill
+                    ' The panel added last docks first, so the grids take the top.
+                    .Controls.Add(COPanel02)
+                    .Controls.Add(COPanel01)
+                End With
+
+                With COPanel01
+                    .Dock = DockStyle.Top
+                    .Height = 200
+                    .Controls.Add(CODataGridViewMobilePckets)
+                    .Controls.Add(CODataGridViewMobilePcketsGroups)
+                End With
+
+                For Each ODataGridView In New DataGridView() {CODataGridViewMobilePcketsGroups, CODataGridViewMobilePckets}
+                    With ODataGridView
+                        .Dock = DockStyle.Fill
+                        .AlternatingRowsDefaultCellStyle.BackColor = Color.AliceBlue
+                        .SelectionMode = DataGridViewSelectionMode.FullRowSelect
+                        .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                        .AllowUserToDeleteRows = False
+                        .AllowUserToAddRows = False
+                        .AllowUserToResizeRows = False
+                        .ReadOnly = True
+                    End With
+                Next
+
+                With CODataGridViewMobilePcketsGroups
+                    .Dock = DockStyle.Left
+                    .Width = 250
+                End With
+
+                With COPanel02
+                    .Dock = DockStyle.Fill
+                    .Controls.Add(COTabControlRazpisania)
+                End With
+
+                COTabControlRazpisaniaTabPageDelnik.Text = "ДЕЛНИК"
+                COTabControlRazpisaniaTabPagePredpraznik.Text = "ПРЕДПРАЗНИК"
+                COTabControlRazpisaniaTabPagePraznik.Text = "ПРАЗНИК"
+                COTabControlRazpisaniaGenerator.Text = "ГЕНЕРАТОР"
+                With COTabControlRazpisania
+                    .Dock = DockStyle.Fill
+                    .TabPages.AddRange(New TabPage() {COTabControlRazpisaniaTabPageDelnik, COTabControlRazpisaniaTabPagePredpraznik, COTabControlRazpisaniaTabPagePraznik, COTabControlRazpisaniaGenerator})
+                End With
+
+                COCTimeTablegenerator.FInterfaceIni()
+                COTabControlRazpisaniaGenerator.Controls.Add(COCTimeTablegenerator)
+
+                ' The group names are the values FRecoordinateGroups matches.
+                With CODataTableMobilePcketsGroups
+                    .Columns.Add("ГРУПА МОБИЛНИ ПАКЕТИ")
+                    .Rows.Add("МЛАДОСТ")
+                    .Rows.Add("ЛЮЛИН")
+                    .Rows.Add("ДИАНАБАД")
+                    .Rows.Add("ОВЧА КУПЕЛ")
+                End With
+
+                ' Each packet is the line and stop that FRecoordinate reads.
+                For Each ODataTable In New DataTable() {CODataTableMobilePcketsGroupsMladost, CODataTableMobilePcketsGroupsLulin, CODataTableMobilePcketsGroupsDianabad, CODataTableMobilePcketsGroupsOvchaKupel}
+                    ODataTable.Columns.Add("Линия на градския транспорт начална")
+                    ODataTable.Columns.Add("Спирка начална")
+                Next
+                CODataTableMobilePcketsGroupsMladost.Rows.Add("76", "Метростанция Младост 1")
+                CODataTableMobilePcketsGroupsMladost.Rows.Add("111", "Метростанция Младост 1")
+                CODataTableMobilePcketsGroupsLulin.Rows.Add("77", "Метростанция Люлин")
+                CODataTableMobilePcketsGroupsDianabad.Rows.Add("76", "Дианабад")
+                CODataTableMobilePcketsGroupsOvchaKupel.Rows.Add("260", "Овча купел")
+
+                ' The row CTimeTablegenerator writes: line, stop and day, then one cell for each
+                ' hour 1 to 24.
+                With CODataTableRazpisania
+                    .Columns.Add("Linia")
+                    .Columns.Add("Spirka")
+                    .Columns.Add("DelnikPredpraznikPrazik")
+                    For OIntHour = 1 To 24
+                        .Columns.Add(CStr(OIntHour))
+                    Next
+                    .Rows.Add(New String() {"76", "Метростанция Младост 1", "ДЕЛНИК","","","","","5.10", "6.10", "7.10", "8.10", "9.10", "10.10", "11.10", "12.10", "13.10", "14.10", "15.10", "16.10", "17.10", "18.10", "19.10", "20.10", "","","",""})
+                    .Rows.Add(New String() {"76", "Метростанция Младост 1", "ДЕЛНИК","","","","","5.40", "6.40", "7.40", "8.40", "9.40", "10.40", "11.40", "12.40", "13.40", "14.40", "15.40", "16.40", "17.40", "18.40", "19.40", "20.40", "","","",""})
+                    .Rows.Add(New String() {"76", "Метростанция Младост 1", "ПРАЗНИК","","","","","","6.10", "7.10", "8.10", "9.10", "10.10", "11.10", "12.10", "13.10", "14.10", "15.10", "16.10", "17.10", "18.10", "19.10", "20.10", "","","",""})
+                    .Rows.Add(New String() {"111", "Метростанция Младост 1", "ДЕЛНИК","","","","","5.25", "6.25", "7.25", "8.25", "9.25", "10.25", "11.25", "12.25", "13.25", "14.25", "15.25", "16.25", "17.25", "18.25", "19.25", "20.25", "","","",""})
+                    .Rows.Add(New String() {"111", "Метростанция Младост 1", "ДЕЛНИК","","","","","5.55", "6.55", "7.55", "8.55", "9.55", "10.55", "11.55", "12.55", "13.55", "14.55", "15.55", "16.55", "17.55", "18.55", "19.55", "20.55", "","","",""})
+                    .Rows.Add(New String() {"111", "Метростанция Младост 1", "ПРАЗНИК","","","","","","6.25", "7.25", "8.25", "9.25", "10.25", "11.25", "12.25", "13.25", "14.25", "15.25", "16.25", "17.25", "18.25", "19.25", "20.25", "","","",""})
+                    .Rows.Add(New String() {"77", "Метростанция Люлин", "ДЕЛНИК","","","","","","6.00", "7.00", "8.00", "9.00", "10.00", "11.00", "12.00", "13.00", "14.00", "15.00", "16.00", "17.00", "18.00", "19.00", "20.00", "","","",""})
+                    .Rows.Add(New String() {"77", "Метростанция Люлин", "ДЕЛНИК","","","","","","6.30", "7.30", "8.30", "9.30", "10.30", "11.30", "12.30", "13.30", "14.30", "15.30", "16.30", "17.30", "18.30", "19.30", "20.30", "","","",""})
+                    .Rows.Add(New String() {"77", "Метростанция Люлин", "ПРАЗНИК","","","","","","","7.00", "8.00", "9.00", "10.00", "11.00", "12.00", "13.00", "14.00", "15.00", "16.00", "17.00", "18.00", "19.00", "20.00", "","","",""})
+                    .Rows.Add(New String() {"76", "Дианабад", "ДЕЛНИК","","","","","5.20", "6.20", "7.20", "8.20", "9.20", "10.20", "11.20", "12.20", "13.20", "14.20", "15.20", "16.20", "17.20", "18.20", "19.20", "20.20", "","","",""})
+                    .Rows.Add(New String() {"76", "Дианабад", "ДЕЛНИК","","","","","5.50", "6.50", "7.50", "8.50", "9.50", "10.50", "11.50", "12.50", "13.50", "14.50", "15.50", "16.50", "17.50", "18.50", "19.50", "20.50", "","","",""})
+                    .Rows.Add(New String() {"76", "Дианабад", "ПРАЗНИК","","","","","","6.20", "7.20", "8.20", "9.20", "10.20", "11.20", "12.20", "13.20", "14.20", "15.20", "16.20", "17.20", "18.20", "19.20", "20.20", "","","",""})
+                    .Rows.Add(New String() {"260", "Овча купел", "ДЕЛНИК","","","","","","6.15", "7.15", "8.15", "9.15", "10.15", "11.15", "12.15", "13.15", "14.15", "15.15", "16.15", "17.15", "18.15", "19.15", "20.15", "","","",""})
+                    .Rows.Add(New String() {"260", "Овча купел", "ДЕЛНИК","","","","","","6.45", "7.45", "8.45", "9.45", "10.45", "11.45", "12.45", "13.45", "14.45", "15.45", "16.45", "17.45", "18.45", "19.45", "20.45", "","","",""})
+                    .Rows.Add(New String() {"260", "Овча купел", "ПРАЗНИК","","","","","","","7.15", "8.15", "9.15", "10.15", "11.15", "12.15", "13.15", "14.15", "15.15", "16.15", "17.15", "18.15", "19.15", "20.15", "","","",""})
+                End With
+
+                ' The packets grid opens on the first group's packets.
+                CODataGridViewMobilePcketsGroups.DataSource = CODataTableMobilePcketsGroups
+                CODataGridViewMobilePckets.DataSource = CODataTableMobilePcketsGroupsMladost
+            End Function
 
         End Class
 

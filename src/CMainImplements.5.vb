@@ -329,7 +329,7 @@ Partial Public Class CMainImplements
             Private Sub OLabelContact02_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OLabelContact02.MouseUp
 
                 Dim ILCmd As String
-                Dim LiMail As String = "mail@support-mail.example"
+                Dim LiMail As String = "mail@support.example"
                 Dim ILSubject As String = "Mail from BENEFIT Application User"
                 Dim strMsg As String = "До Георги Димитров"
 
