@@ -35,10 +35,11 @@ Partial Public Class CMainImplements
                              ByVal INOCObjectDesignTimeToProceed As CObjectDesighTimeAbstractionBase _
                                    ) As Boolean
 
-                        ' Hashtable.Remove does not throw on a missing key, so this check only
-                        ' decides whether the message is shown.
-                        If COHashtable.Contains(INOCObjectDesignTimeToProceed.FGetPorednostPlusID) Then
-                            COHashtable.Remove(INOCObjectDesignTimeToProceed.FGetPorednostPlusID)
+                        ' The register is keyed by A02StrID, as in FADD. Hashtable.Remove does not
+                        ' throw on a missing key, so this check only decides whether the message
+                        ' is shown.
+                        If COHashtable.Contains(INOCObjectDesignTimeToProceed.A02StrID) Then
+                            COHashtable.Remove(INOCObjectDesignTimeToProceed.A02StrID)
                         Else
                             MsgBox("On Global Register REMOVE - Dublicated Design Time Base Object ID!!!")
                         End If

@@ -37,8 +37,8 @@ Partial Public Class CMainImplements
 						' Previous content is detached from the panel, not disposed.
 						COPanelContent.Controls.Clear()
 						' A control added here leaves INControlCollection, because a control has
-						' only one parent.
-						For	Each OC_Ctl In INControlCollection
+						' only one parent, so the loop runs over a copy of the collection.
+						For	Each OC_Ctl In New ArrayList(INControlCollection)
 							COPanelContent.Controls.Add(OC_Ctl)
 						Next 
 					End Set
@@ -89,7 +89,8 @@ Partial Public Class CMainImplements
 					Set(ByVal INCControlCollection As Control.ControlCollection)
 						Dim OCtl As Object
 						COPanelContent.Controls.Clear()
-                        For Each OCtl In INCControlCollection
+                        ' The copy keeps the loop whole while each control leaves the collection.
+                        For Each OCtl In New ArrayList(INCControlCollection)
                             ' This skips a control already added earlier in this same pass.
                             If Not COPanelContent.Controls.Contains(OCtl) Then
                                 COPanelContent.Controls.Add(OCtl)

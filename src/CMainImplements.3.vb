@@ -232,6 +232,8 @@ Partial Public Class CMainImplements
                 Public Function FNodeMoveUp(ByVal InOTreeNode As TreeNode) As Boolean
 
                     Dim ONodeParent As TreeNode = Nothing
+                    ' A removed node reports Index 0, so the index is read before the move.
+                    Dim OIntIndex As Integer = InOTreeNode.Index
 
                     ' The first sibling cannot move up.
                     If InOTreeNode.Index = 0 Then
@@ -240,11 +242,11 @@ Partial Public Class CMainImplements
 
                     If InOTreeNode.Parent Is Nothing Then
                         COTreeView.Nodes.Remove(InOTreeNode)
-                        COTreeView.Nodes.Insert(InOTreeNode.Index - 1, InOTreeNode)
+                        COTreeView.Nodes.Insert(OIntIndex - 1, InOTreeNode)
                     Else 'InOTreeNode.Parent is Nothing
                         ONodeParent = InOTreeNode.Parent
                         ONodeParent.Nodes.Remove(InOTreeNode)
-                        ONodeParent.Nodes.Insert(InOTreeNode.Index - 1, InOTreeNode)
+                        ONodeParent.Nodes.Insert(OIntIndex - 1, InOTreeNode)
                     End If 'InOTreeNode.Parent is Nothing
                     ' The moved node is selected again and scrolled into view.
                     COTreeView.SelectedNode = InOTreeNode
@@ -255,6 +257,7 @@ Partial Public Class CMainImplements
                 Public Function FNodeMoveDown(ByVal InOTreeNode As TreeNode) As Boolean
 
                     Dim ONodeParent As TreeNode = Nothing
+                    Dim OIntIndex As Integer = InOTreeNode.Index
 
                     ' The last sibling, at root or under a parent, cannot move down.
                     If InOTreeNode.Parent Is Nothing Then
@@ -269,11 +272,11 @@ Partial Public Class CMainImplements
 
                     If InOTreeNode.Parent Is Nothing Then
                         COTreeView.Nodes.Remove(InOTreeNode)
-                        COTreeView.Nodes.Insert(InOTreeNode.Index + 1, InOTreeNode)
+                        COTreeView.Nodes.Insert(OIntIndex + 1, InOTreeNode)
                     Else 'InOTreeNode.Parent is Nothing
                         ONodeParent = InOTreeNode.Parent
                         ONodeParent.Nodes.Remove(InOTreeNode)
-                        ONodeParent.Nodes.Insert(InOTreeNode.Index + 1, InOTreeNode)
+                        ONodeParent.Nodes.Insert(OIntIndex + 1, InOTreeNode)
                     End If 'InOTreeNode.Parent is Nothing
 
                     COTreeView.SelectedNode = InOTreeNode
@@ -574,9 +577,9 @@ Partial Public Class CMainImplements
 
                     Dim OROwCurrentCheck As DataRow
 
-                    For Each OROwCurrentCheck In CODataTable.Rows
+                    For Each OROwCurrentCheck In CODataTableFiltered.Rows
                         OROwCurrentCheck.Item("CheckState") = False
-                    Next 'OROwCurrentCheck In CODataTable.Rows
+                    Next 'OROwCurrentCheck In CODataTableFiltered.Rows
 
 
                 End Function
@@ -590,7 +593,7 @@ Partial Public Class CMainImplements
                     ' The open cell edit is committed before the values are read.
                     CODataGridView.EndEdit()
 
-                    ' An unchecked or DBNull row clears CheckState in every row of the full table
+                    ' An unchecked or DBNull row clears CheckState in every row the grid shows
                     ' first. A checked row is only turned off, and the other rows are left as they
                     ' are.
                     If CODataGridView.CurrentRow.Cells("CheckState").Value Is DBNull.Value Then
@@ -682,7 +685,10 @@ Partial Public Class CMainImplements
                 Private Shared Function FDataRowToOCObjectDesighTimeAbstractionBaseTransfer( _
                 ByVal InODataRow As DataRow _
                 ) As CObjectDesighTimeAbstractionBase
-                    Return Nothing
+                    ' The type ID and the order have no column. A DBNull cell gives an empty text.
+                    With InODataRow
+                        Return New CObjectDesighTimeAbstractionBase("", .Item("ItemID").ToString, .Item("OwnerID").ToString, 0, .Item("БГ").ToString, .Item("ENG").ToString)
+                    End With
                 End Function
 
 #End Region 'Methods

@@ -61,7 +61,7 @@ Partial Public Class CMainImplements
                             '
                             ' one
                             '
-                            .Append(Format(CStr(Me.A04LongPorednost), CMainImplements.CGenofond.CConstants.CForInternalUse.CoStrFormatPorednost))
+                            .Append(Format(Me.A04LongPorednost, CMainImplements.CGenofond.CConstants.CForInternalUse.CoStrFormatPorednost))
 
                             '
                             ' two
