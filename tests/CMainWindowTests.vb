@@ -16,20 +16,13 @@ Public Class CMainWindowTests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ProjectSiteItemOpensItsBrowserPage()
+    <Theory>
+    <InlineData("01", GetType(CDesigner.CProjectHomePage))>
+    <InlineData("02", GetType(CDesigner.CSCGM))>
+    Public Sub WebItemOpensItsBrowserPage(ByVal StrTag As String, ByVal OPageType As Type)
         Run(Sub()
-                Dim OPage As Control = OpenMenuItem("01")
-                Assert.IsType(Of CDesigner.CProjectHomePage)(OPage)
-                Assert.IsType(Of WebBrowser)(OPage.Controls(0))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub TimetablesItemOpensItsBrowserPage()
-        Run(Sub()
-                Dim OPage As Control = OpenMenuItem("02")
-                Assert.IsType(Of CDesigner.CSCGM)(OPage)
+                Dim OPage As Control = OpenMenuItem(StrTag)
+                Assert.IsType(OPageType, OPage)
                 Assert.IsType(Of WebBrowser)(OPage.Controls(0))
             End Sub)
     End Sub
