@@ -102,9 +102,10 @@ Partial Public Class CMainImplements
                         .Dock = DockStyle.Top
                         ' Title row height follows the title label's background image.
                         .Height = My.Resources.PannelWithTitulTopLineTitulLabel.Size.Height
+                        ' The label is added first, so it docks last, between the side pieces.
+                        .Controls.Add(COLabelTitul)
                         .Controls.Add(COPictureBoxCOPanelTitulTopLineMiddleLeft)
                         .Controls.Add(COPictureBoxCOPanelTitulTopLineMiddleRight)
-                        .Controls.Add(COLabelTitul)
                     End With
 
                     'COPictureBoxCOPanelTitulTopLineMiddleLeft

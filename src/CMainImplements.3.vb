@@ -180,6 +180,7 @@ Partial Public Class CMainImplements
                     End If 'COTreeView.Nodes.Count = 0
 
                     COTreeView.SelectedNode = COTreeView.Nodes(0)
+                    Return True
 
                 End Function 'FNOdeSelectedSetFirst
 
@@ -671,11 +672,10 @@ Partial Public Class CMainImplements
                             Else
                                 ORRowHost("БГ") = ORRowSource("БГ")
                                 ORRowHost("ENG") = ORRowSource("ENG")
+                                OCObjectDesignTimeAbstractionBase = FDataRowToOCObjectDesighTimeAbstractionBaseTransfer(ORRowHost)
+                                CMainImplements.CGenofond.CSessionInfo.CDesignTime.CHashtableObjectsAtDesignTimeAll.FAlter(OCObjectDesignTimeAbstractionBase)
                             End If
                         End If
-
-                        OCObjectDesignTimeAbstractionBase = FDataRowToOCObjectDesighTimeAbstractionBaseTransfer(ORRowHost)
-                        CMainImplements.CGenofond.CSessionInfo.CDesignTime.CHashtableObjectsAtDesignTimeAll.FAlter(OCObjectDesignTimeAbstractionBase)
                     Next 'ORRowSource in CODataTableFiltered.Rows
 
 

@@ -25,6 +25,11 @@ Partial Public Class CMainImplements
             ''' Clearing first keeps one extractor per tab.
             ''' </summary>
             Private Function FRecoordinate() As Boolean
+                ' The old extractors are disposed, which also takes them off their tabs.
+                If CORazpisanieExtracorDelnik IsNot Nothing Then CORazpisanieExtracorDelnik.Dispose()
+                If CORazpisanieExtracorPraznik IsNot Nothing Then CORazpisanieExtracorPraznik.Dispose()
+                ' With no packet row (an unknown or empty group) both tabs stay empty.
+                If CODataGridViewMobilePckets.CurrentCell Is Nothing Then Return False
                 COTabControlRazpisaniaTabPageDelnik.Controls.Clear()
                 ' "ДЕЛНИК" and "ПРАЗНИК" must match the values in the DelnikPredpraznikPrazik
                 ' column exactly, or the tab shows no rows.
@@ -142,9 +147,8 @@ Partial Public Class CMainImplements
                 Next
 
                 Dim result(10) As String
-                ' Only rows 0 to 9 are built and written out, so row 10 of arr never reaches the
-                ' output.
-                For j = 0 To 9
+                ' Rows 0 to 10 are built and written out, one for each row of arr.
+                For j = 0 To 10
                     ' Asterisks stand in for double quotes until the Replace below, so every "*"
                     ' typed into the line, stop or day fields also becomes a quote.
                     result(j) = ".Rows.Add(New String() {*" & Trim(COTBLinia.FGetPresentation.A01StrText) & "*, *" & _
@@ -169,7 +173,7 @@ Partial Public Class CMainImplements
                     arr(n, color) = lst.GetByIndex(j)
                 Next
 
-                For k = 0 To 9
+                For k = 0 To 10
                     ' Hour columns 1 to 24 are emitted in order, which gives every row 24 time
                     ' cells after the line, stop and day cells.
                     For j = 1 To 24
@@ -192,7 +196,7 @@ Partial Public Class CMainImplements
 
                 'WRITE THE RESULT
                 COTB.Text = ""
-                For k = 0 To 9
+                For k = 0 To 10
                     COTB.Text += result(k) & vbCrLf
                 Next
                 ' Leaves the generated rows selected in the text box.

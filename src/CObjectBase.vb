@@ -40,12 +40,12 @@ Partial Public Class CMainImplements
                 '
                 Dim result As System.Windows.Forms.PreProcessControlState = MyBase.PreProcessControlMessage(msg)
 
-                MsgBox("SS")
+                Return result
 
             End Function
 
             Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
-                MsgBox("eee")
+                Return MyBase.PreProcessMessage(msg)
             End Function
 
             Private Sub CObjectBase_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseCaptureChanged

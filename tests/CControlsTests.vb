@@ -39,16 +39,40 @@ Public Class CControlsTests
     End Sub
 
     <Fact>
-    Public Sub PageWithoutTitleTakesTheGivenControls()
+    Public Sub PagesWithAndWithoutTitleTakeTheGivenControls()
         Run(Sub()
                 Dim OPage As CInterfaceElementBasePageWithoutTitul = Shown(New CInterfaceElementBasePageWithoutTitul)
                 OPage.FInterfaceIni()
+                Dim OTitled As CInterfaceElementBasePageWithTitul = Shown(New CInterfaceElementBasePageWithTitul)
+                OTitled.FInterfaceIni()
                 Dim OGiven As New Panel
                 Dim OControls As Control() = {New Label, New TextBox, New Button}
                 OGiven.Controls.AddRange(OControls)
                 OPage.CPContent = OGiven.Controls
                 Assert.Equal(OControls, OPage.COPanelContent.Controls.Cast(Of Control).ToArray)
+                OTitled.CPContent = OPage.CPContent
+                Assert.Equal(OControls, OTitled.CPContent.Cast(Of Control).ToArray)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BaseControlHandsKeysOnToTheBasePreprocessing()
+        Dim BlnTabProcessed As Boolean
+        Dim OKeyState As PreProcessControlState
+        Dim ONext As New TextBox
+        Assert.Null(RunClosingMessageBox(
+            Sub()
+                Dim OBase As CInterfaceElementBase = Shown(New CInterfaceElementBase)
+                OBase.Parent.Controls.Add(ONext)
+                OBase.Focus()
+                Dim OTab As Message = Message.Create(OBase.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)
+                BlnTabProcessed = OBase.PreProcessMessage(OTab)
+                Dim OKey As Message = Message.Create(OBase.Handle, &H100, New IntPtr(Keys.A), IntPtr.Zero)
+                OKeyState = OBase.PreProcessControlMessage(OKey)
+            End Sub))
+        Assert.True(BlnTabProcessed)
+        Assert.True(ONext.Focused)
+        Assert.Equal(PreProcessControlState.MessageNotNeeded, OKeyState)
     End Sub
 
 End Class

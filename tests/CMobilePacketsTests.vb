@@ -68,6 +68,28 @@ Public Class CMobilePacketsTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingAGroupWithNoPacketsEmptiesTheTimetables()
+        Run(Sub()
+                Dim OPage As Control = OpenMenuItem("03")
+                Dim OGroups As DataGridView = Grid(OPage, "ГРУПА МОБИЛНИ ПАКЕТИ")
+                Dim OPackets As DataGridView = Grid(OPage, "Спирка начална")
+                ChooseRow(OGroups, 0)
+                ChooseRow(OPackets, 0)
+                Dim OTable As DataTable = CType(OGroups.DataSource, DataTable)
+                OTable.Rows.Add("ДРУГА")
+                Try
+                    ChooseRow(OGroups, 4)
+                    Assert.Equal(0, OPackets.Rows.Count)
+                    Assert.Empty(FindAll(Of DataGridView)(TabPage(OPage, "ДЕЛНИК")))
+                    Assert.Empty(FindAll(Of DataGridView)(TabPage(OPage, "ПРАЗНИК")))
+                Finally
+                    ChooseRow(OGroups, 0)
+                    OTable.Rows.RemoveAt(4)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ChoosingAPacketShowsOnlyItsWeekdayAndHolidayRows()
         Run(Sub()
                 Dim OPage As Control = OpenMenuItem("03")
@@ -111,7 +133,7 @@ Public Class CMobilePacketsTests
     Public Sub GeneratorTurnsPastedTimesIntoRows()
         Run(Sub()
                 Dim ORows As List(Of String()) = Generate("6:05 6:35 7:10")
-                Assert.Equal(10, ORows.Count)
+                Assert.Equal(11, ORows.Count)
                 Assert.All(ORows, Sub(StrCells) Assert.Equal(New String() {"76", "Дианабад", "ДЕЛНИК"}, StrCells.Take(3).ToArray))
                 Assert.All(ORows, Sub(StrCells) Assert.Equal(27, StrCells.Length))
                 Assert.Equal(New String() {"6=6.05", "7=7.10"}, Hours(ORows(0)))

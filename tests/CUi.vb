@@ -45,7 +45,7 @@ Friend Module CUi
         MainForm.Invoke(OAction)
     End Sub
 
-    ''' <summary>Runs OAction on the UI thread, closes the message box it shows and returns its text.</summary>
+    ''' <summary>Runs OAction on the UI thread, closes each message box it shows and returns the first one's text.</summary>
     Public Function RunClosingMessageBox(ByVal OAction As Action) As String
         Dim StrText As String = Nothing
         Run(Sub()
@@ -54,8 +54,7 @@ Friend Module CUi
                     Sub()
                         For Each OOpen As Form In Application.OpenForms
                             If OOpen.GetType.Name = "MessageBoxForm" Then
-                                StrText = CStr(OOpen.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(OOpen))
-                                OTimer.Stop()
+                                If StrText Is Nothing Then StrText = CStr(OOpen.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(OOpen))
                                 OOpen.Close()
                                 Exit For
                             End If
