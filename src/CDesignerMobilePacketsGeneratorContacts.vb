@@ -52,17 +52,17 @@ Partial Public Class CMainImplements
                 FRecoordinateGroups()
             End Sub
             Private Function FRecoordinateGroups() As Boolean
-                Dim InOrCurrentGroups As Object = CODataGridViewMobilePcketsGroups.Rows(CODataGridViewMobilePcketsGroups.CurrentCell.RowIndex).Cells("ГРУПА МОБИЛНИ ПАКЕТИ").Value
+                Dim OCurrentGroup As Object = CODataGridViewMobilePcketsGroups.Rows(CODataGridViewMobilePcketsGroups.CurrentCell.RowIndex).Cells("ГРУПА МОБИЛНИ ПАКЕТИ").Value
 
                 ' The group name must match one of these strings exactly. Any other value unbinds
                 ' the packet grid.
-                If InOrCurrentGroups = "МЛАДОСТ" Then
+                If OCurrentGroup = "МЛАДОСТ" Then
                     CODataGridViewMobilePckets.DataSource = CODataTableMobilePcketsGroupsMladost
-                ElseIf InOrCurrentGroups = "ЛЮЛИН" Then
+                ElseIf OCurrentGroup = "ЛЮЛИН" Then
                     CODataGridViewMobilePckets.DataSource = CODataTableMobilePcketsGroupsLulin
-                ElseIf InOrCurrentGroups = "ДИАНАБАД" Then
+                ElseIf OCurrentGroup = "ДИАНАБАД" Then
                     CODataGridViewMobilePckets.DataSource = CODataTableMobilePcketsGroupsDianabad
-                ElseIf InOrCurrentGroups = "ОВЧА КУПЕЛ" Then
+                ElseIf OCurrentGroup = "ОВЧА КУПЕЛ" Then
                     CODataGridViewMobilePckets.DataSource = CODataTableMobilePcketsGroupsOvchaKupel
                 Else
                     CODataGridViewMobilePckets.DataSource = Nothing
@@ -114,12 +114,12 @@ Partial Public Class CMainImplements
             Private Function FGenerate() As Boolean
                 Dim j As Integer = 0
                 Dim k As Integer = 0
-                Dim l As Decimal = 0
+                Dim departure As Decimal = 0
 
-                Dim n As Integer
-                Dim color As Integer
+                Dim row As Integer
+                Dim hour As Integer
                 Dim arr(,) As Object
-                Dim line1 As Integer = 0
+                Dim previousHour As Integer = 0
                 ' Rows 0 to 10 hold successive departures within one hour, and columns 0 to 24 are
                 ' the hour. A twelfth departure in one hour, or an hour above 24, falls outside
                 ' the array and throws.
@@ -139,10 +139,10 @@ Partial Public Class CMainImplements
                     ' strings left by doubled spaces. Any longer token that is not numeric makes
                     ' CDec throw.
                     If Len(Trim(words(j))) >= 3 Then
-                        l = CDec(Trim(words(j)))
+                        departure = CDec(Trim(words(j)))
                         ' SortedList keeps the times in ascending order. Add throws on a duplicate
                         ' key, so the same time pasted twice aborts the generation.
-                        lst.Add(l, l)
+                        lst.Add(departure, departure)
                     End If
                 Next
 
@@ -160,17 +160,17 @@ Partial Public Class CMainImplements
                 For j = 0 To lst.Count - 1
                     ' Int truncates the time to its hour, which picks the column. For example,
                     ' 6.05 and 6.35 both give 6.
-                    color = Int(lst.GetByIndex(j))
+                    hour = Int(lst.GetByIndex(j))
                     ' Because the list is sorted, a change of hour resets the row counter. Each
                     ' later time in the same hour goes one row lower. With "6:05 6:35 7:10", row 0
                     ' gets 6.05 in column 6 and 7.10 in column 7, and row 1 gets 6.35 in column 6.
-                    If color <> line1 Then
-                        n = 0
-                        line1 = color
+                    If hour <> previousHour Then
+                        row = 0
+                        previousHour = hour
                     Else
-                        n += 1
+                        row += 1
                     End If
-                    arr(n, color) = lst.GetByIndex(j)
+                    arr(row, hour) = lst.GetByIndex(j)
                 Next
 
                 For k = 0 To 10
@@ -217,23 +217,23 @@ Partial Public Class CMainImplements
                 End With
 
                 Dim lOWriteDataRow As Boolean
-                Dim InORow As DataRow = Nothing
+                Dim ORow As DataRow = Nothing
                 lOWriteDataRow = True
 
                 ' Clone copies only the schema, so the filtered table starts empty and the source
                 ' table is never changed.
                 ODatatable = INODataTable.Clone
                 ODatatable.Rows.Clear()
-                For Each InORow In INODataTable.Rows
+                For Each ORow In INODataTable.Rows
                     lOWriteDataRow = True
                     ' A row is kept only when line, stop and day type all match.
-                    If InORow("Linia") <> InOStrLinia Then lOWriteDataRow = False
-                    If InORow("Spirka") <> InOstrSpirka Then lOWriteDataRow = False
-                    If InORow("DelnikPredpraznikPrazik") <> InOStrPraznikDelnik Then lOWriteDataRow = False
+                    If ORow("Linia") <> InOStrLinia Then lOWriteDataRow = False
+                    If ORow("Spirka") <> InOstrSpirka Then lOWriteDataRow = False
+                    If ORow("DelnikPredpraznikPrazik") <> InOStrPraznikDelnik Then lOWriteDataRow = False
 
                     If lOWriteDataRow Then
                         ' ItemArray copies the values into a new row in the filtered table.
-                        ODatatable.Rows.Add(InORow.ItemArray)
+                        ODatatable.Rows.Add(ORow.ItemArray)
                     End If
                 Next
 

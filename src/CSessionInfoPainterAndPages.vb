@@ -25,13 +25,13 @@ Partial Public Class CMainImplements
                             ' The registered instance is changed in place, so every holder of
                             ' that object sees the new owner, order, caption and content. The
                             ' ID itself is never changed.
-                            Dim LoNOCObjectToPrepareForAdd As CGenofond.CObjectsDefinitions.CDesignTime.CObjectDesighTimeAbstractionBase = CType(COHashtable.Item(INOCObjectDesignTimeToProceed.A02StrID), CGenofond.CObjectsDefinitions.CDesignTime.CObjectDesighTimeAbstractionBase)
+                            Dim LoNOCObjectToAlter As CGenofond.CObjectsDefinitions.CDesignTime.CObjectDesighTimeAbstractionBase = CType(COHashtable.Item(INOCObjectDesignTimeToProceed.A02StrID), CGenofond.CObjectsDefinitions.CDesignTime.CObjectDesighTimeAbstractionBase)
 
-                            LoNOCObjectToPrepareForAdd.A03StrIDOwner = INOCObjectDesignTimeToProceed.A03StrIDOwner
+                            LoNOCObjectToAlter.A03StrIDOwner = INOCObjectDesignTimeToProceed.A03StrIDOwner
 
-                            LoNOCObjectToPrepareForAdd.A04LongPorednost = INOCObjectDesignTimeToProceed.A04LongPorednost
-                            LoNOCObjectToPrepareForAdd.A05StrCaption = INOCObjectDesignTimeToProceed.A05StrCaption
-                            LoNOCObjectToPrepareForAdd.A06StrContent = INOCObjectDesignTimeToProceed.A06StrContent
+                            LoNOCObjectToAlter.A04LongPorednost = INOCObjectDesignTimeToProceed.A04LongPorednost
+                            LoNOCObjectToAlter.A05StrCaption = INOCObjectDesignTimeToProceed.A05StrCaption
+                            LoNOCObjectToAlter.A06StrContent = INOCObjectDesignTimeToProceed.A06StrContent
                         End If
                     End Function
                     ''' <summary>
@@ -185,7 +185,7 @@ Partial Public Class CMainImplements
                 Case "03"
                     If COSplitContainer.COPanelRight.Controls.Contains(COCMobilePackets) = False Then
                         COSplitContainer.COPanelRight.Controls.Add(COCMobilePackets)
-                        COCMobilePackets.FIntefaceIni()
+                        COCMobilePackets.FInterfaceIni()
                     End If
                     COCMobilePackets.BringToFront()
                 Case "04"
@@ -287,7 +287,7 @@ Partial Public Class CMainImplements
             ''' Builds the page: the groups and packets grids above, the timetable tabs and the
             ''' generator below. The tables hold a small sample in the form the generator writes.
             ''' </summary>
-            Public Function FIntefaceIni() As Boolean
+            Public Function FInterfaceIni() As Boolean
                 Dim OIntHour As Integer
                 Dim ODataGridView As DataGridView
                 Dim ODataTable As DataTable
