@@ -524,10 +524,8 @@ Partial Public Class CMainImplements
                 ''' </summary>
                 Private Function FStatusActuate() As Boolean
 
-                    Const vCON_BOOLEAN_TRUE As Boolean = True
-
                     Select Case CoBooleanGotTheFocus
-                        Case Not vCON_BOOLEAN_TRUE
+                        Case False
                             Select Case CoIntStatus
                                 Case 0
                                     COCInterfaceelementBaseButton24.FImageChange("_4101")
@@ -536,7 +534,7 @@ Partial Public Class CMainImplements
                                     COCInterfaceelementBaseButton24.FImageChange("_4001")
                                     COTB.ReadOnly = True
                             End Select
-                        Case vCON_BOOLEAN_TRUE
+                        Case True
                             Select Case CoIntStatus
                                 Case 0
                                     COCInterfaceelementBaseButton24.FImageChange("_4102")

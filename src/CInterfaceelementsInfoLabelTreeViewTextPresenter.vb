@@ -218,9 +218,7 @@ Partial Public Class CMainImplements
                 Public Function FNodeGetCurrent() As TreeNode
                     ' Returns Nothing when no node has been registered or nothing is selected.
                     If COHashtableAllTreeNodes.Count < 1 Then Return Nothing
-                    Dim ONodeCurrent As TreeNode = COTreeView.SelectedNode
-                    If ONodeCurrent Is Nothing Then Return Nothing
-                    Return ONodeCurrent
+                    Return COTreeView.SelectedNode
                 End Function
 
 
@@ -630,7 +628,6 @@ Partial Public Class CMainImplements
                     FTablesCoordinate()
 
                     Dim ORRowSource As DataRow = Nothing
-                    Dim ORRowFiltered As DataRow = Nothing
 
                     ' The filtered table is rebuilt from the full table. Every rebuilt row is in
                     ' the Added state, so the next FTablesCoordinate copies all of them back.
@@ -640,7 +637,7 @@ Partial Public Class CMainImplements
                         ' A row is kept when its OwnerID is a key in the given table, such as the
                         ' node Tags from FNodeGetAllNodes.
                         If InOHashtableCurrentNOdesIds.Contains(ORRowSource("OwnerID")) Then
-                            ORRowFiltered = CODataTableFiltered.Rows.Add(ORRowSource.ItemArray)
+                            CODataTableFiltered.Rows.Add(ORRowSource.ItemArray)
                         End If 'InOHashtableCurrentNOdesIds.Contains(ORRowSource("OwnerID"))
                     Next 'ORRowSource in CODataTable.Rows
 

@@ -54,14 +54,10 @@ Partial Public Class CMainImplements
         Protected Friend Shared Function FStringWidthAndHeightMeasure( _
          ByVal InOStringTomeasure As String, _
          ByVal InOFontOfTheString As System.Drawing.Font) As System.Drawing.SizeF
-            Dim OObjFont As Font
             Dim OObjBitmap As Bitmap
             Dim OObjGraphics As Graphics
             Dim OObjSizeOfTheString As SizeF
 
-            ' The caller's font is only read here and never disposed. The caller keeps ownership
-            ' of it.
-            OObjFont = InOFontOfTheString
             '
             ' create bitmap
             '
@@ -75,7 +71,9 @@ Partial Public Class CMainImplements
             '
             ' proceed required string
             '
-            OObjSizeOfTheString = OObjGraphics.MeasureString(InOStringTomeasure, OObjFont)
+            ' The caller's font is only read here and never disposed. The caller keeps ownership
+            ' of it.
+            OObjSizeOfTheString = OObjGraphics.MeasureString(InOStringTomeasure, InOFontOfTheString)
 
             '
             ' release the object

@@ -38,9 +38,7 @@ Partial Public Class CMainImplements
                 '
                 ' Chages process in order to chage the pre process order
                 '
-                Dim result As System.Windows.Forms.PreProcessControlState = MyBase.PreProcessControlMessage(msg)
-
-                Return result
+                Return MyBase.PreProcessControlMessage(msg)
 
             End Function
 
