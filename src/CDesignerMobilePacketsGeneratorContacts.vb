@@ -283,14 +283,14 @@ Partial Public Class CMainImplements
                 End With
 
                 With OPanelContact01
-                    .Padding = New Padding(5, 5, 5, 0)
+                    .Padding = New Padding(CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 0)
                     .Dock = DockStyle.Top
                     .Height = 27
                     .Controls.Add(OLabelContact01)
                 End With
 
                 With OPanelContact02
-                    .Padding = New Padding(5, 5, 5, 0)
+                    .Padding = New Padding(CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, CGenofond.CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 0)
                     .Dock = DockStyle.Top
                     .Height = 27
                     .Controls.Add(OLabelContact02)

@@ -431,7 +431,7 @@ Partial Public Class CMainImplements
                     With COPanelForTB
                         .Dock = DockStyle.Fill
                         ' The top padding moves the borderless text down inside the framed panel.
-                        .Padding = New System.Windows.Forms.Padding(5, 4, 5, 0)
+                        .Padding = New System.Windows.Forms.Padding(CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 4, CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 0)
                         .BorderStyle = BorderStyle.FixedSingle
                         .Controls.Add(COTB)
                     End With

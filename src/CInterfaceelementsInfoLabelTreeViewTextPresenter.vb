@@ -147,7 +147,7 @@ Partial Public Class CMainImplements
 
                     With Me
                         .Dock = DockStyle.Fill
-                        .Padding = New Padding(0, CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 0, 5)
+                        .Padding = New Padding(0, CConstants.CInterface.SizesAndMargins.COIntPaddingStandart, 0, CConstants.CInterface.SizesAndMargins.COIntPaddingStandart)
                         .Controls.Add(COPanel)
                     End With 'Me
 

@@ -133,7 +133,7 @@ Partial Public Class CMainImplements
                 .BackColor = CGenofond.CConstants.CInterface.CColors.COColorInterfaceElementCommonBackColor
                 .ImageList = CGenofond.CSharedObjects.CImageListImageList48X48.CPExpose
                 .ShowRootLines = False
-                .ItemHeight = 33
+                .ItemHeight = CGenofond.CConstants.CInterface.SizesAndMargins.COIntTreeViewItemHeight32
             End With
 
             FTVPaint()
