@@ -9,7 +9,6 @@ Partial Public Class CMainImplements
 #Region "REALISATION Secondary Classes"
 
     Partial Protected Friend Class CDesigner
-#Region "OLD"
 
         Partial Protected Friend Class CMobilePackets
             Inherits UserControl
@@ -73,7 +72,6 @@ Partial Public Class CMainImplements
 
 
         End Class
-#End Region
 
 
         Private Class CTimeTablegenerator
